@@ -35,11 +35,13 @@ Public NotInheritable Class MainPage
         If addressTextBox.Text = String.Empty Then
             Exit Sub
         End If
-        If addressTextBox.Text.StartsWith("http://") = False Then
+        Dim address As Uri = Nothing
+        If (addressTextBox.Text.StartsWith("http://") = False AndAlso addressTextBox.Text.StartsWith("https://") = False) OrElse
+            Uri.TryCreate(addressTextBox.Text, UriKind.Absolute, address) = False Then
             Dim dialog = New MessageDialog("URLが不正です。")
             Await dialog.ShowAsync()
         Else
-            WebView1.Navigate(New Uri(addressTextBox.Text, UriKind.Absolute))
+            WebView1.Navigate(address)
         End If
     End Sub
 End Class

@@ -23,9 +23,10 @@ Public Class AppTests
     End Sub
 
     <Fact>
-    Public Sub OkOpensOnlyAnHttpAddress()
-        Assert.Equal({"URLが不正です。", "http://localhost/a", "Suspended"},
-                     Run("okButton", "addressTextBox=example.com", "okButton", "addressTextBox=http://localhost/a", "okButton"))
+    Public Sub OkOpensOnlyAnHttpOrHttpsAddress()
+        Assert.Equal({"URLが不正です。", "URLが不正です。", "http://localhost/a", "https://localhost/b", "Suspended"},
+                     Run("okButton", "addressTextBox=example.com", "okButton", "addressTextBox=http://", "okButton",
+                         "addressTextBox=http://localhost/a", "okButton", "addressTextBox=https://localhost/b", "okButton"))
     End Sub
 
     <Fact>
